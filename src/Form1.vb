@@ -71,7 +71,7 @@ Public Class Form1
 
 
     Private Sub mSettings_Click(sender As System.Object, e As System.EventArgs) Handles mSettings.Click
-        Form2.ShowDialog()
+        setting.ShowDialog()
     End Sub
 
     ''' <summary>

@@ -1,0 +1,48 @@
+Imports System.Threading
+
+''' <summary>
+''' Runs test code on one thread with a message loop, the way the program runs its forms: the
+''' default form instances (My.Forms) and the WebClient events belong to that thread.
+''' </summary>
+Public Module Ui
+    Private ReadOnly marshal As Control = StartLoop()
+
+    Private Function StartLoop() As Control
+        Dim ready As New ManualResetEvent(False)
+        Dim target As Control = Nothing
+        Dim t As New Thread(Sub()
+                                target = New Control()
+                                target.CreateControl()
+                                Dim unused = target.Handle
+                                ready.Set()
+                                Application.Run()
+                            End Sub)
+        t.IsBackground = True
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        ready.WaitOne()
+        Return target
+    End Function
+
+    Public Sub Run(ByVal action As Action)
+        marshal.Invoke(action)
+    End Sub
+
+    ''' <summary>Pumps messages until the condition holds; fails after the timeout.</summary>
+    Public Sub WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 30)
+        Dim until As Date = Date.Now.AddSeconds(seconds)
+        Do Until condition()
+            If Date.Now > until Then Throw New TimeoutException("condition not met")
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
+    End Sub
+
+    ''' <summary>A fresh main window, as the program's default instance, shown and loaded.</summary>
+    Public Function NewStartup() As startup
+        App.MyProject.Forms.startup = Nothing
+        Dim form As startup = App.MyProject.Forms.startup
+        form.Show()
+        Return form
+    End Function
+End Module
