@@ -147,7 +147,7 @@ Public Class controlEvents
             Dim _uri As New Uri(uripath)
             ' The saved name uses only the author ID, so two memos by one author in one format
             ' share a path.
-            placeOfDl = .placeOfSave.Text & "\" & idnOfMovieAuthor & aryVariantOfExt(1)
+            placeOfDl = System.IO.Path.Combine(.placeOfSave.Text, idnOfMovieAuthor & aryVariantOfExt(1))
             currentDirectory = .explorer.DocumentTitle
             ' +11 is the 1-based shift plus the 10-character title prefix. Removing the suffix
             ' below leaves the author name for column 0.

@@ -4,6 +4,8 @@ Imports System.IO
 Public Module Fixture
     ''' <summary>A folder holding ffmpeg.exe, a link to the installed ffmpeg, ending with "/".</summary>
     Public ReadOnly FfmpegFolder As String = MakeFfmpegFolder()
+    ''' <summary>The stub site's data folder.</summary>
+    Public ReadOnly SiteData As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/site/data"))
 
     Private Function MakeFfmpegFolder() As String
         Dim folder As String = NewFolder()

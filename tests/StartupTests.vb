@@ -17,7 +17,7 @@ Public Class StartupTests
         Ui.Run(Sub()
                    Dim form As startup = Ui.NewStartup()
                    form.placeOfSave.Text = "/kept"
-                   CloseNextDialog(Sub(d) d.DialogResult = DialogResult.Cancel)
+                   Ui.CloseNextDialog(Sub(d) d.DialogResult = DialogResult.Cancel)
                    form.selectPath.PerformClick()
                    Assert.Equal("/kept", form.placeOfSave.Text)
                End Sub)
@@ -34,21 +34,5 @@ Public Class StartupTests
                    dialog.Version.GetType().GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(dialog.Version, {EventArgs.Empty})
                    Assert.True(dialog.IsDisposed)
                End Sub)
-    End Sub
-
-    ''' <summary>Answers the next modal dialog that opens on the UI thread.</summary>
-    Public Sub CloseNextDialog(ByVal answer As Action(Of Form))
-        Dim known As New List(Of Form)(Application.OpenForms.Cast(Of Form)())
-        Dim timer As New Timer() With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms
-                                       If Not known.Contains(f) AndAlso f.Modal Then
-                                           timer.Stop()
-                                           answer(f)
-                                           Exit For
-                                       End If
-                                   Next
-                               End Sub
-        timer.Start()
     End Sub
 End Class

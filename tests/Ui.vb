@@ -1,5 +1,8 @@
 Imports System.Threading
 
+' The tests share one UI thread and the default form instances, so they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs test code on one thread with a message loop, the way the program runs its forms: the
 ''' default form instances (My.Forms) and the WebClient events belong to that thread.
@@ -45,4 +48,20 @@ Public Module Ui
         form.Show()
         Return form
     End Function
+
+    ''' <summary>Answers the next modal dialog that opens on the UI thread.</summary>
+    Public Sub CloseNextDialog(ByVal answer As Action(Of Form))
+        Dim known As New List(Of Form)(Application.OpenForms.Cast(Of Form)())
+        Dim timer As New Windows.Forms.Timer() With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms
+                                       If Not known.Contains(f) AndAlso f.Modal Then
+                                           timer.Stop()
+                                           answer(f)
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+    End Sub
 End Module
