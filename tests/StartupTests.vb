@@ -31,7 +31,7 @@ Public Class StartupTests
                    Assert.Equal("Ugomemo Explorer β", dialog.ApplicationTitle.Text)
                    Assert.Equal("Version 1.0.0.5", dialog.Version.Text)
                    Assert.Equal("Copyright 2010 Example Author. All right reserved.", dialog.Copyright.Text)
-                   dialog.Version.GetType().GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(dialog.Version, {EventArgs.Empty})
+                   Ui.Click(dialog.Version)
                    Assert.True(dialog.IsDisposed)
                End Sub)
     End Sub

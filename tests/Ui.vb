@@ -64,4 +64,9 @@ Public Module Ui
                                End Sub
         timer.Start()
     End Sub
+
+    ''' <summary>Clicks a control that has no PerformClick (a picture, a label).</summary>
+    Public Sub Click(ByVal target As Control)
+        target.GetType().GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {EventArgs.Empty})
+    End Sub
 End Module
