@@ -24,6 +24,33 @@ Public Class StartupTests
     End Sub
 
     <Fact>
+    Public Sub PathShowsTheFolderOrTheNoPathMessage()
+        Ui.Run(Sub()
+                   Dim form As startup = Ui.NewStartup()
+                   For Each folder As String In {"/some/folder", ""}
+                       Dim shown As String = Nothing
+                       form.placeOfSave.Text = folder
+                       Ui.CloseNextDialog(Sub(box)
+                                              shown = box.Text & ":" & box.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(box).ToString()
+                                              box.Close()
+                                          End Sub)
+                       form.showAllPath.PerformClick()
+                       Assert.Equal("パス:" & If(folder = "", "パスが選択されていません", folder), shown)
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExitClosesTheWindowAndDisposesTheBrowser()
+        Ui.Run(Sub()
+                   Dim form As startup = Ui.NewStartup()
+                   form.mFileExit.PerformClick()
+                   Assert.True(form.IsDisposed)
+                   Assert.True(form.explorer.IsDisposed)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub VersionDialogShowsTheAssemblyTexts()
         Ui.Run(Sub()
                    Dim dialog As New versionInfoScr()
