@@ -31,6 +31,9 @@ Public Class BrowserTests
         Ui.Run(Sub()
                    Dim form As startup = DownloadTests.NewDownloadWindow(False)
                    Enter(form, DownloadTests.MemoPage)
+                   ' A modal dialog disables the form, and Mono then refreshes the browser.
+                   Ui.CloseNextDialog(Sub(d) d.Close())
+                   App.MyProject.Forms.setting.ShowDialog()
                    DownloadTests.Download(form, form.dlAsPpm)
                    Assert.Equal("たろう", form.dlList.Rows(0).Cells(0).Value)
                    form.dlList.CurrentCell = form.dlList.Rows(0).Cells(0)

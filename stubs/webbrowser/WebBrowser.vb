@@ -3,7 +3,8 @@
 ' the assembly mono-webkit and uses it as a Mono.WebBrowser.IWebBrowser. Go fetches the page
 ' through the http_proxy setting, reads its <title>, keeps the history, and raises LoadStarted,
 ' LoadCommited and LoadFinished with the address; Back and Forward move through the history the
-' same way. Members that the WinForms control never calls stay empty.
+' same way, and Reload shows the current page again. Members that the WinForms control never
+' calls stay empty.
 Imports System.Collections.Generic
 Imports System.Net
 Imports System.Reflection
@@ -127,6 +128,12 @@ Namespace Mono.WebKit
             Show(history(current))
             Return True
         End Function
+
+        ''' <summary>The control reloads on Refresh, which Mono calls when a modal dialog disables
+        ''' the form.</summary>
+        Public Sub Reload(ByVal opt As ReloadOption)
+            If current >= 0 Then Show(history(current))
+        End Sub
 
         Public Function get_CanGoBack() As Boolean
             Return current > 0
