@@ -100,8 +100,8 @@ Public Class Form1
                 remindMenues.Items(1).Enabled = False
             End If
 
-            ' Cells(1) is the toSave column.
-            If My.Computer.FileSystem.FileExists(dlList.CurrentRow.Cells(1).Value) Then
+            ' Cells(1) is the toSave column; encoding also needs the saved file.
+            If remindMenues.Items(1).Enabled AndAlso My.Computer.FileSystem.FileExists(dlList.CurrentRow.Cells(1).Value) Then
                 remindMenues.Items(1).Enabled = True
             Else
                 remindMenues.Items(1).Enabled = False

@@ -74,8 +74,13 @@ Public Class controlEvents
             relpath = .dlList.CurrentRow.Cells(2).Value
             .dlCancel.Enabled = True
             ' Uses the second client so a resume can run beside a new download. DownloadFileAsync
-            ' fetches the whole file again and writes over the saved path.
-            _WebClient2.DownloadFileAsync(uri, relpath)
+            ' fetches the whole file again and writes over the saved path, which it hands on to
+            ' DownloadFileCompleted.
+            Try
+                _WebClient2.DownloadFileAsync(uri, relpath, relpath)
+            Catch ex As Exception
+                MsgBox("ダウンロードエラーが発生しました。時間をおいて再度試してください", MsgBoxStyle.Critical, "ダウンロードエラー")
+            End Try
         End With
     End Sub
     Public Sub eventGotoAuthor()
@@ -125,7 +130,8 @@ Public Class controlEvents
                 idnOfMovieAuthor = Mid$(idnOfMovieAuthor, 1, idnOfMovieAuthor.IndexOf("@"))
             Catch ex As ArgumentException
                 .beginDl.Enabled = True
-                Return vbNull
+                .dlCancel.Enabled = False
+                Return ""
             End Try
             ' +7 is the 1-based shift plus "movie/", so the example gives "M".
             idnOfPhotoMemo = Mid$(currentUrl, currentUrl.IndexOf("movie") + 7)
@@ -162,7 +168,7 @@ Public Class controlEvents
             Try
                 ' WebClient throws if it is already busy; that and any other start error end in
                 ' the message below.
-                _WebClient.DownloadFileAsync(_uri, placeOfDl)
+                _WebClient.DownloadFileAsync(_uri, placeOfDl, placeOfDl)
             Catch ex As Exception
                 MsgBox("ダウンロードエラーが発生しました。時間をおいて再度試してください", MsgBoxStyle.Critical, "ダウンロードエラー")
             End Try
@@ -182,36 +188,38 @@ Public Class controlEvents
         Dim currentRelativePath As String
         Dim err1 As System.IO.FileNotFoundException
         With startup
-            .dlCancel.Enabled = False
-            .beginDl.Enabled = True
+            ' The other client may still be running.
+            .dlCancel.Enabled = _WebClient.IsBusy Or _WebClient2.IsBusy
+            .beginDl.Enabled = Not _WebClient.IsBusy
             .dlProgress.Value = 0
             If e.Cancelled = True Then
                 .recievedBytes.Text = "キャンセルされました"
                 ' Setting 0 deletes the file on cancel.
                 If My.Settings.doWhenCancel = 0 Then
-                    My.Computer.FileSystem.DeleteFile(startup.path)
+                    My.Computer.FileSystem.DeleteFile(e.UserState)
                 End If
             ElseIf e.Error Is Nothing Then
-                ' The encode step checks and converts the last grid row, which need not be the row
-                ' whose download just finished.
+                ' e.UserState is the saved path of the download that just finished.
                 .recievedBytes.Text = "完了しました"
                 ''dlcompleted
                 If My.Settings.encodeWhenDlCompleted Then 'エンコードへ行くよ！
                     ''encodeWhendlCompletedは通常はチェックが付いている 外すこともある
-                    If .dlList.Rows(.dlList.RowCount - 1).Cells(2).Value.ToString.IndexOf("flv") >= 0 Then
+                    If e.UserState.ToString.IndexOf("flv") >= 0 Then
                         ''もし拡張子が.flvならば
-                        currentRelativePath = publicFunctions.ffmpegOptionParser(My.Settings.ffmpegEncodeOption, My.Settings.ffmpeg & "ffmpeg.exe", .dlList.Rows(.dlList.RowCount - 1).Cells(2).Value, .dlList.Rows(.dlList.RowCount - 1).Cells(2).Value, My.Settings.fileExtension)
+                        currentRelativePath = publicFunctions.ffmpegOptionParser(My.Settings.ffmpegEncodeOption, My.Settings.ffmpeg & "ffmpeg.exe", e.UserState, e.UserState, My.Settings.fileExtension)
                         Try
                             ' Wait=True blocks the UI thread until the encoder exits. A missing
-                            ' executable leaves the handler early and skips the status reset.
+                            ' executable is reported and leaves the handler early, skipping the
+                            ' status reset.
                             Call Shell(currentRelativePath, AppWinStyle.NormalFocus, True)
                         Catch err1
+                            MsgBox(err1.Message)
                             Exit Sub
                         End Try
                         If My.Settings.deleteWhenEncCompleted Then ''変換後の動画を消去する
                             ' Runs only after Shell returns, so the source is never removed
                             ' mid-encode.
-                            Call My.Computer.FileSystem.DeleteFile(.dlList.Rows(.dlList.RowCount - 1).Cells(2).Value)
+                            Call My.Computer.FileSystem.DeleteFile(e.UserState)
                         End If
                     End If
                 End If

@@ -121,10 +121,61 @@ Public Class DownloadTests
                    form.dlList.CurrentCell = form.dlList.Rows(0).Cells(0)
                    form.resumeMemoDl.PerformClick()
                    Assert.True(form.dlCancel.Enabled)
+                   Dim message As String = Nothing
+                   Ui.CloseNextDialog(Sub(d)
+                                          message = d.Text
+                                          d.Close()
+                                      End Sub)
+                   form.resumeMemoDl.PerformClick()
+                   Assert.Equal("ダウンロードエラー", message)
                    Ui.WaitFor(Function() File.Exists(saved) AndAlso Not form.dlCancel.Enabled)
                    Assert.Equal(1, form.dlList.RowCount)
                    form.encodeSelectedMemo.PerformClick()
                    Assert.True(New FileInfo(saved & ".mp4").Length > 0)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AResumedEarlierRowIsTheFileThatIsEncodedOrDeletedOnCancel()
+        Ui.Run(Sub()
+                   Dim form As startup = NewDownloadWindow(False)
+                   Dim flv As String = Download(form, form.dlAsFlv)
+                   Dim ppm As String = Download(form, form.dlAsPpm)
+                   form.dlList.CurrentCell = form.dlList.Rows(0).Cells(0)
+                   App.Settings.encodeWhenDlCompleted = True
+                   form.resumeMemoDl.PerformClick()
+                   Ui.WaitFor(Function() Not form.dlCancel.Enabled)
+                   Assert.True(New FileInfo(flv & ".mp4").Length > 0)
+                   App.Settings.encodeWhenDlCompleted = False
+                   App.Settings.doWhenCancel = 0
+                   form.resumeMemoDl.PerformClick()
+                   form.dlCancel.PerformClick()
+                   Ui.WaitFor(Function() Not form.dlCancel.Enabled)
+                   Assert.False(File.Exists(flv))
+                   Assert.True(File.Exists(ppm))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheOlderWindowOffersEncodeOnlyForAnFlvWhenFfmpegIsFound()
+        Ui.Run(Sub()
+                   Dim form As startup = NewDownloadWindow(False)
+                   Dim older As New Form1()
+                   older.Show()
+                   For Each format As RadioButton In {form.dlAsPpm, form.dlAsFlv}
+                       Dim saved As String = Download(form, format)
+                       older.dlList.Rows.Add(form.dlList.Rows(form.dlList.RowCount - 1).Cells(1).Value, saved)
+                   Next
+                   Dim encodeOffered = Function(row As Integer) As Boolean
+                                           older.dlList.CurrentCell = older.dlList.Rows(row).Cells(0)
+                                           older.remindMenues.Show(older.dlList, Drawing.Point.Empty)
+                                           older.remindMenues.Close()
+                                           Return older.encodeSelectedMemo.Enabled
+                                       End Function
+                   Assert.False(encodeOffered(0))
+                   Assert.True(encodeOffered(1))
+                   App.Settings.ffmpeg = "/nowhere/"
+                   Assert.False(encodeOffered(1))
                End Sub)
     End Sub
 
