@@ -32,7 +32,7 @@ Public Class master
         Me.Close()
     End Sub
 
-    Private Sub Form3_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub master_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ffmpegOption.Text = My.Settings.ffmpegEncodeOption
 
         If My.Computer.FileSystem.FileExists(My.Settings.ffmpeg + "ffmpeg.exe") = True Then

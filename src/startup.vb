@@ -5,11 +5,11 @@ Public Class startup
     Private controlExpr As New controlEvents
 
     'form load to close
-    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub startup_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Releases whatever controlEvents holds before the form closes.
         controlExpr.disposeUsedResources()
     End Sub
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub startup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'setting_initialize
         pageReturn.Image.RotateFlip(RotateFlipType.RotateNoneFlipX)
         explorer.Navigate(My.Settings.homepageSetting)

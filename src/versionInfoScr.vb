@@ -11,7 +11,7 @@ Public NotInheritable Class versionInfoScr
     ''' The version text has no {0} or {1} placeholders, so the Format call leaves the designer text
     ''' unchanged.
     ''' </summary>
-    Private Sub SplashScreen1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub versionInfoScr_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' アプリケーション タイトルを、アセンブリタイトルとしてセットする。
         If My.Application.Info.Title <> "" Then
             ApplicationTitle.Text = My.Application.Info.Title
