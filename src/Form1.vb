@@ -30,7 +30,7 @@ Public Class Form1
     End Sub
 
     Private Sub pageForward_Click(sender As System.Object, e As System.EventArgs) Handles pageForward.Click
-        controlExpr.eventPageForward()
+        controlExpr.eventGoBack()
     End Sub
 
     Private Sub explorer_Navigated(sender As Object, e As System.Windows.Forms.WebBrowserNavigatedEventArgs) Handles explorer.Navigated
@@ -39,7 +39,7 @@ Public Class Form1
     End Sub
 
     Private Sub pageReturn_Click(sender As System.Object, e As System.EventArgs) Handles pageReturn.Click
-        controlExpr.eventPageReturn()
+        controlExpr.eventGoForward()
     End Sub
 
     Public Sub urlOfActived_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles urlOfActived.KeyDown

@@ -8,13 +8,10 @@ Public Class controlEvents
     ''制御系の関数もここに記述します
     Dim WithEvents _WebClient As New System.Net.WebClient
     Dim WithEvents _WebClient2 As New System.Net.WebClient
-    ''' <summary>
-    ''' Goes back in browser history; eventPageReturn goes forward.
-    ''' </summary>
-    Public Sub eventPageForward()
+    Public Sub eventGoBack()
         startup.explorer.GoBack()
     End Sub
-    Public Sub eventPageReturn()
+    Public Sub eventGoForward()
         startup.explorer.GoForward()
     End Sub
     Public Sub eventActivingPage()

@@ -26,14 +26,14 @@ Public Class startup
 
     'some events
     Private Sub pageForward_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pageForward.Click
-        controlExpr.eventPageForward()
+        controlExpr.eventGoBack()
     End Sub
     Private Sub explorer_Navigated(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserNavigatedEventArgs) Handles explorer.Navigated
         controlExpr.eventActivingPage()
         urlOfActived.Text = explorer.Url.OriginalString
     End Sub
     Private Sub pageReturn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pageReturn.Click
-        controlExpr.eventPageReturn()
+        controlExpr.eventGoForward()
     End Sub
     Public Sub urlOfActived_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles urlOfActived.KeyDown
         If e.KeyCode = Keys.Enter Then
