@@ -29,16 +29,14 @@ Public Class controlEvents
     ''' </summary>
     Public Function eventSelectFolder()
         Dim result As DialogResult
-        Dim resultToUseFUL As String
         With startup
             result = .selectFolderTOPlaceOfDownload.ShowDialog()
             If result = Windows.Forms.DialogResult.Cancel Then
                 Return .placeOfSave.Text
             Else
-                resultToUseFUL = .selectFolderTOPlaceOfDownload.SelectedPath
+                Return .selectFolderTOPlaceOfDownload.SelectedPath
             End If
         End With
-        Return resultToUseFUL
     End Function
     Public Sub eventShowAllPathWithAlert()
         Dim pathString As String
@@ -64,17 +62,17 @@ Public Class controlEvents
     End Sub
     Public Sub eventResumeDl()
         Dim uri As Uri
-        Dim relpath As String
+        Dim placeOfDl As String
         With startup
             ' CurrentRow is Nothing when no row is selected, and this line then throws.
             uri = New Uri(.dlList.CurrentRow.Cells(1).Value)
-            relpath = .dlList.CurrentRow.Cells(2).Value
+            placeOfDl = .dlList.CurrentRow.Cells(2).Value
             .dlCancel.Enabled = True
             ' Uses the second client so a resume can run beside a new download. DownloadFileAsync
             ' fetches the whole file again and writes over the saved path, which it hands on to
             ' DownloadFileCompleted.
             Try
-                _WebClient2.DownloadFileAsync(uri, relpath, relpath)
+                _WebClient2.DownloadFileAsync(uri, placeOfDl, placeOfDl)
             Catch ex As Exception
                 MsgBox("ダウンロードエラーが発生しました。時間をおいて再度試してください", MsgBoxStyle.Critical, "ダウンロードエラー")
             End Try
@@ -107,18 +105,18 @@ Public Class controlEvents
             Dim idnOfPhotoMemo As String = ""
             Dim currentUrl As String = .urlOfActived.Text
             Dim aryVariantOfExt() As String = {"", ""} '' aryVariantOfExt(0) = ファイルの拡張子になります 先頭のドットはついていません
-            Dim pathwithFileName As String = ""       ''aryVariantOfExt(1) = URL文字列生成時の拡張子 なぜか拡張子は動画の作成者情報をもとに定義されるようです
-            Dim bindexOfDlGoal As Integer
-            Dim currentDirectory As String
+            ''aryVariantOfExt(1) = URL文字列生成時の拡張子 なぜか拡張子は動画の作成者情報をもとに定義されるようです
+            Dim indexOfDlFormat As Integer
+            Dim nameOfMovieAuthor As String
             ' Static, so it holds the next grid row index across calls. It matches the row count
             ' only while rows are added here alone.
             Static index As Integer = 0
             If .dlAsPpm.Checked Then
-                bindexOfDlGoal = 0
+                indexOfDlFormat = 0
             ElseIf .dlAsFlv.Checked Then
-                bindexOfDlGoal = 1
+                indexOfDlFormat = 1
             Else
-                bindexOfDlGoal = 2
+                indexOfDlFormat = 2
             End If
             Try
                 idnOfMovieAuthor = Mid$(currentUrl, currentUrl.IndexOf("jp") + 4)
@@ -136,7 +134,7 @@ Public Class controlEvents
             If idnOfPhotoMemo.IndexOf("?") > 0 Then
                 idnOfPhotoMemo = Mid$(idnOfPhotoMemo, 1, idnOfPhotoMemo.IndexOf("?"))
             End If
-            Select Case bindexOfDlGoal
+            Select Case indexOfDlFormat
                 Case 0
                     aryVariantOfExt = {"ppm", ".ppm"}
                 Case 1
@@ -151,14 +149,14 @@ Public Class controlEvents
             ' The saved name uses only the author ID, so two memos by one author in one format
             ' share a path.
             placeOfDl = System.IO.Path.Combine(.placeOfSave.Text, idnOfMovieAuthor & aryVariantOfExt(1))
-            currentDirectory = .explorer.DocumentTitle
+            nameOfMovieAuthor = .explorer.DocumentTitle
             ' +11 is the 1-based shift plus the 10-character title prefix. Removing the suffix
             ' below leaves the author name for column 0.
-            currentDirectory = Mid$(currentDirectory, currentDirectory.IndexOf("うごメモはてな - ") + 11)
-            currentDirectory = currentDirectory.Replace("さんの作品", "")
+            nameOfMovieAuthor = Mid$(nameOfMovieAuthor, nameOfMovieAuthor.IndexOf("うごメモはてな - ") + 11)
+            nameOfMovieAuthor = nameOfMovieAuthor.Replace("さんの作品", "")
             ' The row is added before the download starts, so it stays even when the start fails.
             .dlList.Rows.Add()
-            .dlList.Rows(index).Cells(0).Value = currentDirectory
+            .dlList.Rows(index).Cells(0).Value = nameOfMovieAuthor
             .dlList.Rows(index).Cells(1).Value = uripath
             .dlList.Rows(index).Cells(2).Value = placeOfDl
             index = index + 1
@@ -182,7 +180,7 @@ Public Class controlEvents
         End With
     End Sub
     Private Sub _WebClient_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles _WebClient.DownloadFileCompleted, _WebClient2.DownloadFileCompleted
-        Dim currentRelativePath As String
+        Dim optionsString As String
         Dim err1 As System.IO.FileNotFoundException
         With startup
             ' The other client may still be running.
@@ -203,12 +201,12 @@ Public Class controlEvents
                     ''encodeWhendlCompletedは通常はチェックが付いている 外すこともある
                     If e.UserState.ToString.IndexOf("flv") >= 0 Then
                         ''もし拡張子が.flvならば
-                        currentRelativePath = publicFunctions.ffmpegOptionParser(My.Settings.ffmpegEncodeOption, My.Settings.ffmpeg & "ffmpeg.exe", e.UserState, e.UserState, My.Settings.fileExtension)
+                        optionsString = publicFunctions.ffmpegOptionParser(My.Settings.ffmpegEncodeOption, My.Settings.ffmpeg & "ffmpeg.exe", e.UserState, e.UserState, My.Settings.fileExtension)
                         Try
                             ' Wait=True blocks the UI thread until the encoder exits. A missing
                             ' executable is reported and leaves the handler early, skipping the
                             ' status reset.
-                            Call Shell(currentRelativePath, AppWinStyle.NormalFocus, True)
+                            Call Shell(optionsString, AppWinStyle.NormalFocus, True)
                         Catch err1
                             MsgBox(err1.Message)
                             Exit Sub
@@ -232,18 +230,18 @@ Public Class controlEvents
         '' ダウンロードしたうごメモの URLから作成者と記事のIDを抽出
         ''ダウンロードURLの例
         ''http://image.ugomemo.hatena.ne.jp/flv/xxxxx/xxxxxxxxxxxx.flv
-        Dim inIdnUgomemoMemo As String = ""
         Dim inIdnUgomemoAuthor As String = ""
+        Dim inIdnUgomemoMemo As String = ""
         ' For ".../flv/A/M.flv" with ".flv", +5 is the 1-based shift plus "flv/", giving
         ' "A/M.flv". The dot-less extension must first appear as the folder segment.
-        inIdnUgomemoMemo = Mid$(dlurl, dlurl.IndexOf(flext.Replace(".", "")) + 5)
+        inIdnUgomemoAuthor = Mid$(dlurl, dlurl.IndexOf(flext.Replace(".", "")) + 5)
         ' +2 is the 1-based shift plus "/", giving "M.flv".
-        inIdnUgomemoAuthor = Mid$(inIdnUgomemoMemo, inIdnUgomemoMemo.IndexOf("/") + 2)
-        inIdnUgomemoMemo = Mid$(inIdnUgomemoMemo, 1, inIdnUgomemoMemo.IndexOf("/"))
-        inIdnUgomemoAuthor = inIdnUgomemoAuthor.Replace(flext, "")
+        inIdnUgomemoMemo = Mid$(inIdnUgomemoAuthor, inIdnUgomemoAuthor.IndexOf("/") + 2)
+        inIdnUgomemoAuthor = Mid$(inIdnUgomemoAuthor, 1, inIdnUgomemoAuthor.IndexOf("/"))
+        inIdnUgomemoMemo = inIdnUgomemoMemo.Replace(flext, "")
         ' Element 0 holds the author ID ("A") and element 1 the memo ID ("M"), the order
         ' makeUrlWithTwoIdentifier takes.
-        Dim aryExtracted() As String = {inIdnUgomemoMemo, inIdnUgomemoAuthor}
+        Dim aryExtracted() As String = {inIdnUgomemoAuthor, inIdnUgomemoMemo}
         Return aryExtracted
     End Function
     Public Function makeUrlWithTwoIdentifier(ByVal kindOfMakeUrl As Boolean, ByVal author As String, ByVal memo As String)
@@ -259,11 +257,11 @@ Public Class controlEvents
     Public Function returnExt()
         With startup
             Dim ext As String = ""
-            Dim dstr As String = .dlList.CurrentRow.Cells(1).Value
+            Dim dlurl As String = .dlList.CurrentRow.Cells(1).Value
             ' Checks run in order ppm, then flv; anything else counts as 3gp.
-            If dstr.IndexOf("ppm") >= 0 Then
+            If dlurl.IndexOf("ppm") >= 0 Then
                 ext = ".ppm"
-            ElseIf dstr.IndexOf("flv") >= 0 Then
+            ElseIf dlurl.IndexOf("flv") >= 0 Then
                 ext = ".flv"
             Else
                 ext = ".3gp"
