@@ -74,37 +74,33 @@ Public Class Form1
         setting.ShowDialog()
     End Sub
 
-    ''' <summary>
-    ''' Items(0) is resumeMemoDl and Items(1) is encodeSelectedMemo, by the designer's AddRange
-    ''' order. Reordering the menu changes which item each index targets.
-    ''' </summary>
     Private Sub remindMenues_Opening(sender As System.Object, e As System.ComponentModel.CancelEventArgs) Handles remindMenues.Opening
         ' With no rows, CurrentRow is Nothing, so this test must stay before any CurrentRow access
         ' below.
         If dlList.RowCount = 0 Then
-            remindMenues.Items(0).Enabled = False
-            remindMenues.Items(1).Enabled = False
+            resumeMemoDl.Enabled = False
+            encodeSelectedMemo.Enabled = False
         ElseIf beginDl.Enabled = False Then
-            remindMenues.Items(0).Enabled = False
-            remindMenues.Items(1).Enabled = False
+            resumeMemoDl.Enabled = False
+            encodeSelectedMemo.Enabled = False
         Else
-            remindMenues.Items(0).Enabled = True
+            resumeMemoDl.Enabled = True
 
             If My.Computer.FileSystem.FileExists(My.Settings.ffmpeg & "ffmpeg.exe") Then
                 If dlList.CurrentRow.Cells(1).Value.ToString.IndexOf("flv") > 0 Then
-                    remindMenues.Items(1).Enabled = True
+                    encodeSelectedMemo.Enabled = True
                 Else
-                    remindMenues.Items(1).Enabled = False
+                    encodeSelectedMemo.Enabled = False
                 End If
             Else
-                remindMenues.Items(1).Enabled = False
+                encodeSelectedMemo.Enabled = False
             End If
 
             ' Cells(1) is the toSave column; encoding also needs the saved file.
-            If remindMenues.Items(1).Enabled AndAlso My.Computer.FileSystem.FileExists(dlList.CurrentRow.Cells(1).Value) Then
-                remindMenues.Items(1).Enabled = True
+            If encodeSelectedMemo.Enabled AndAlso My.Computer.FileSystem.FileExists(dlList.CurrentRow.Cells(1).Value) Then
+                encodeSelectedMemo.Enabled = True
             Else
-                remindMenues.Items(1).Enabled = False
+                encodeSelectedMemo.Enabled = False
             End If
 
         End If

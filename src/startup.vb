@@ -66,33 +66,31 @@ Public Class startup
     End Sub
     Private Sub remindMenues_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles remindMenues.Opening
         If dlList.RowCount = 0 Then
-            ' Menu indices follow the designer order: 0 re-download, 1 encode, 2 author page, 3
-            ' memo page. Reordering the items breaks these checks. An empty list disables all
-            ' four.
+            ' An empty list disables all four items.
             For i As Integer = 0 To 3
                 remindMenues.Items(i).Enabled = False
             Next
         Else
-            remindMenues.Items(2).Enabled = True
-            remindMenues.Items(3).Enabled = True
+            goToAuthor.Enabled = True
+            goToMemo.Enabled = True
             ' While the download button is disabled, re-download and encode stay off. The two page
             ' links stay available.
             If beginDl.Enabled = False Then
-                remindMenues.Items(0).Enabled = False
-                remindMenues.Items(1).Enabled = False
+                resumeMemoDl.Enabled = False
+                encodeSelectedMemo.Enabled = False
             Else
-                remindMenues.Items(0).Enabled = True
+                resumeMemoDl.Enabled = True
                 ' The setting is joined straight to "ffmpeg.exe", so it must end with a path
                 ' separator.
                 If My.Computer.FileSystem.FileExists(My.Settings.ffmpeg + "ffmpeg.exe") = True Then
                     ' Encoding is offered only when the row's save path (column 2) contains "flv".
                     If dlList.CurrentRow.Cells(2).Value.ToString.IndexOf("flv") >= 0 Then
-                        remindMenues.Items(1).Enabled = True
+                        encodeSelectedMemo.Enabled = True
                     Else
-                        remindMenues.Items(1).Enabled = False
+                        encodeSelectedMemo.Enabled = False
                     End If
                 Else
-                    remindMenues.Items(1).Enabled = False
+                    encodeSelectedMemo.Enabled = False
                 End If
             End If
         End If
