@@ -30,8 +30,8 @@ Partial Class master
         Me.deleteWhenCompletedDl = New System.Windows.Forms.CheckBox()
         Me.encodeSetting = New System.Windows.Forms.GroupBox()
         Me.validateFfmpeg = New System.Windows.Forms.Label()
-        Me.reserFfmpeg = New System.Windows.Forms.Button()
-        Me.saveFmpegSetting = New System.Windows.Forms.Button()
+        Me.resetFfmpeg = New System.Windows.Forms.Button()
+        Me.saveFfmpegSetting = New System.Windows.Forms.Button()
         Me.ffmpegOption = New System.Windows.Forms.TextBox()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.allEncodeSetting = New System.Windows.Forms.TabControl()
@@ -119,8 +119,8 @@ Partial Class master
         'encodeSetting
         '
         Me.encodeSetting.Controls.Add(Me.validateFfmpeg)
-        Me.encodeSetting.Controls.Add(Me.reserFfmpeg)
-        Me.encodeSetting.Controls.Add(Me.saveFmpegSetting)
+        Me.encodeSetting.Controls.Add(Me.resetFfmpeg)
+        Me.encodeSetting.Controls.Add(Me.saveFfmpegSetting)
         Me.encodeSetting.Controls.Add(Me.ffmpegOption)
         Me.encodeSetting.Controls.Add(Me.Label1)
         Me.encodeSetting.Location = New System.Drawing.Point(6, 6)
@@ -139,25 +139,25 @@ Partial Class master
         Me.validateFfmpeg.TabIndex = 4
         Me.validateFfmpeg.Text = "ffmpeg："
         '
-        'reserFfmpeg
+        'resetFfmpeg
         '
-        Me.reserFfmpeg.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.reserFfmpeg.Location = New System.Drawing.Point(123, 239)
-        Me.reserFfmpeg.Name = "reserFfmpeg"
-        Me.reserFfmpeg.Size = New System.Drawing.Size(114, 30)
-        Me.reserFfmpeg.TabIndex = 3
-        Me.reserFfmpeg.Text = "設定をリセットする"
-        Me.reserFfmpeg.UseVisualStyleBackColor = True
+        Me.resetFfmpeg.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.resetFfmpeg.Location = New System.Drawing.Point(123, 239)
+        Me.resetFfmpeg.Name = "resetFfmpeg"
+        Me.resetFfmpeg.Size = New System.Drawing.Size(114, 30)
+        Me.resetFfmpeg.TabIndex = 3
+        Me.resetFfmpeg.Text = "設定をリセットする"
+        Me.resetFfmpeg.UseVisualStyleBackColor = True
         '
-        'saveFmpegSetting
+        'saveFfmpegSetting
         '
-        Me.saveFmpegSetting.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.saveFmpegSetting.Location = New System.Drawing.Point(8, 239)
-        Me.saveFmpegSetting.Name = "saveFmpegSetting"
-        Me.saveFmpegSetting.Size = New System.Drawing.Size(114, 30)
-        Me.saveFmpegSetting.TabIndex = 2
-        Me.saveFmpegSetting.Text = "この設定を保存"
-        Me.saveFmpegSetting.UseVisualStyleBackColor = True
+        Me.saveFfmpegSetting.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.saveFfmpegSetting.Location = New System.Drawing.Point(8, 239)
+        Me.saveFfmpegSetting.Name = "saveFfmpegSetting"
+        Me.saveFfmpegSetting.Size = New System.Drawing.Size(114, 30)
+        Me.saveFfmpegSetting.TabIndex = 2
+        Me.saveFfmpegSetting.Text = "この設定を保存"
+        Me.saveFfmpegSetting.UseVisualStyleBackColor = True
         '
         'ffmpegOption
         '
@@ -316,8 +316,8 @@ Partial Class master
     Friend WithEvents downloadSetting As System.Windows.Forms.TabPage
     Friend WithEvents encodeSetting As System.Windows.Forms.GroupBox
     Friend WithEvents validateFfmpeg As System.Windows.Forms.Label
-    Friend WithEvents reserFfmpeg As System.Windows.Forms.Button
-    Friend WithEvents saveFmpegSetting As System.Windows.Forms.Button
+    Friend WithEvents resetFfmpeg As System.Windows.Forms.Button
+    Friend WithEvents saveFfmpegSetting As System.Windows.Forms.Button
     Friend WithEvents ffmpegOption As System.Windows.Forms.TextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents allEncodeSetting As System.Windows.Forms.TabControl

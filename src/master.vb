@@ -23,7 +23,7 @@ Public Class master
     ''' <summary>
     ''' Saves only the option text and leaves the dialog open.
     ''' </summary>
-    Private Sub saveFmpegSetting_Click(sender As System.Object, e As System.EventArgs) Handles saveFmpegSetting.Click
+    Private Sub saveFfmpegSetting_Click(sender As System.Object, e As System.EventArgs) Handles saveFfmpegSetting.Click
         My.Settings.ffmpegEncodeOption = ffmpegOption.Text
     End Sub
 
@@ -57,7 +57,7 @@ Public Class master
         End If
 
         ffmpegSettingOnce.ReadOnly = True
-        ' This template must match the reset value in reserFfmpeg_Click.
+        ' This template must match the reset value in resetFfmpeg_Click.
         ffmpegSettingOnce.Text = "ffmpegPath -i inputResource outputResource.fileExtension"
 
         outputExtension.Text = My.Settings.fileExtension
@@ -66,7 +66,7 @@ Public Class master
         beginEncode.Enabled = False
     End Sub
 
-    Private Sub reserFfmpeg_Click(sender As System.Object, e As System.EventArgs) Handles reserFfmpeg.Click
+    Private Sub resetFfmpeg_Click(sender As System.Object, e As System.EventArgs) Handles resetFfmpeg.Click
         My.Settings.ffmpegEncodeOption = "ffmpegPath -i inputResource outputResource.fileExtension"
         ffmpegOption.Text = My.Settings.ffmpegEncodeOption
     End Sub

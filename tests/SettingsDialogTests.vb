@@ -73,11 +73,11 @@ Public Class SettingsDialogTests
                    Assert.Equal("ffmpeg：認識されています", dialog.validateFfmpeg.Text)
                    dialog.ffmpegOption.Text = "only this"
                    dialog.outputExtension.Text = "avi"
-                   dialog.saveFmpegSetting.PerformClick()
+                   dialog.saveFfmpegSetting.PerformClick()
                    Assert.False(dialog.IsDisposed)
                    Assert.Equal("only this", App.Settings.ffmpegEncodeOption)
                    Assert.Equal("mp4", App.Settings.fileExtension)
-                   dialog.reserFfmpeg.PerformClick()
+                   dialog.resetFfmpeg.PerformClick()
                    Assert.Equal("ffmpegPath -i inputResource outputResource.fileExtension", App.Settings.ffmpegEncodeOption)
                    Assert.Equal(App.Settings.ffmpegEncodeOption, dialog.ffmpegOption.Text)
                    dialog.ffmpegOption.Text = "unsaved"
